@@ -19,6 +19,12 @@ namespace Video_Player_ActiveX
     ]
     public class cVideoPlayerClass : _cVideoPlayer, cVideoPlayer, __cVideoPlayer_Event
     {
+        // Properties
+        [DispId(0x40030004)]
+        public virtual extern int Error { [MethodImpl(MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.InternalCall)] set; }
+        [DispId(0x40030005)]
+        public virtual extern string Filename { [MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: In, MarshalAs(UnmanagedType.BStr)] set; }
+
         // Methods
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030001)]
         public virtual extern int Init([In, Optional, MarshalAs(UnmanagedType.BStr)] string sKey);
@@ -186,5 +192,31 @@ namespace Video_Player_ActiveX
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x6003004b)]
         [return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string SecondsAsTimeString([In] int wSeconds);
+
+        // Events, joined through __cVideoPlayer_EventProvider
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void add_Error(__cVideoPlayer_ErrorEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void remove_Error(__cVideoPlayer_ErrorEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void add_OpenMedia(__cVideoPlayer_OpenMediaEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void remove_OpenMedia(__cVideoPlayer_OpenMediaEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void add_Play(__cVideoPlayer_PlayEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void remove_Play(__cVideoPlayer_PlayEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void add_StopPlay(__cVideoPlayer_StopPlayEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void remove_StopPlay(__cVideoPlayer_StopPlayEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void add_Pause(__cVideoPlayer_PauseEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void remove_Pause(__cVideoPlayer_PauseEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void add_UnPause(__cVideoPlayer_UnPauseEventHandler handler);
+        [MethodImpl(MethodImplOptions.InternalCall)]
+        public virtual extern void remove_UnPause(__cVideoPlayer_UnPauseEventHandler handler);
     }
 }

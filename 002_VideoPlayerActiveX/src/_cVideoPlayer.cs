@@ -15,6 +15,25 @@ namespace Video_Player_ActiveX
     [ComImport]
     public interface _cVideoPlayer
     {
+        [DispId(1073938436)]
+        int Error
+        {
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            get;
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            set;
+        }
+        [DispId(1073938437)]
+        string Filename
+        {
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            [return: MarshalAs(UnmanagedType.BStr)]
+            get;
+            [MethodImpl(MethodImplOptions.InternalCall)]
+            [param: In]
+            [param: MarshalAs(UnmanagedType.BStr)]
+            set;
+        }
         /// <summary>
         /// Each DispId must equal the dispatch ID in the component's type library. Late-bound
         /// callers are routed by these numbers, not by the method names.
