@@ -16,9 +16,8 @@ Friend Class frmMain
 	
 	
 	Private Sub cmdBack_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdBack.Click
-		' The slider holds seconds, from GetPositionInSec, and the jump box must hold an integer
-		' or CInt throws.
-		Call cVideoPlayer1.StepFrames(sldPosition.Value - CInt(txtJumpFrame.Text))
+		' Steps back by the jump box's count of frames; the box must hold an integer or CInt throws.
+		Call cVideoPlayer1.StepFrames(-CInt(txtJumpFrame.Text))
 	End Sub
 	
 	Private Sub cmdFullScreen_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdFullScreen.Click
@@ -126,7 +125,7 @@ Friend Class frmMain
 	End Sub
 	
 	Private Sub cmdGotoNext_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdGotoNext.Click
-		Call cVideoPlayer1.StepFrames(sldPosition.Value + CInt(txtJumpFrame.Text))
+		Call cVideoPlayer1.StepFrames(CInt(txtJumpFrame.Text))
 	End Sub
 	
 	Private Sub cmdReplay_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdReplay.Click
@@ -144,7 +143,10 @@ Friend Class frmMain
 	End Sub
 
     Private Sub frmMain_Resize(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Resize
-
+        ' The picture fills the player control again, as after Play. Resize also comes while the
+        ' designer builds the form, before the player is attached.
+        On Error Resume Next
+        Call cVideoPlayer1.SizeLocateMovie(0, 0, VB6.PixelsToTwipsX(cVideoPlayer1.Width) / VB6.TwipsPerPixelX, VB6.PixelsToTwipsY(cVideoPlayer1.Height) / VB6.TwipsPerPixelY)
     End Sub
 
     Private Sub frmMain_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs) Handles MyBase.FormClosed
