@@ -57,11 +57,11 @@ Public Class LibraryTests
                                           message = e.sErrMessage
                                       End Sub
         Assert.Equal(0, player.Init())
-        Dim code As Integer = player.OpenMovieWindow("missing.avi", False)
+        Dim code As Integer = player.OpenMovieWindow(NotAMovie(), False)
         Assert.NotEqual(0, code)
         Assert.Equal(code, number)
         Assert.Equal(code, player.Error)
-        Assert.Equal("The file was not found.", message)
+        Assert.Equal("The file is not a playable AVI movie.", message)
         Assert.Equal(message, player.CheckError(code))
         Assert.Equal(message, player.CheckError())
     End Sub

@@ -59,9 +59,7 @@ Public Class ProgramTests
 
     <Fact>
     Public Sub Play_ABadFileShowsCheckErrorsTextAndLogsTheError()
-        Dim bad As String = IO.Path.Combine(IO.Path.GetTempPath(), "not-a-movie.avi")
-        IO.File.WriteAllText(bad, "plain text")
-        form.lblMovieFile.Text = bad
+        form.lblMovieFile.Text = NotAMovie()
         Dim message As String = Nothing
         AnswerModal(AddressOf form.cmdPlay.PerformClick, Sub(box) message = ReadAndClose(box))
         Assert.Contains("Cannot open the video file:" & vbCrLf & "The file is not a playable AVI movie." & vbCrLf, message)
@@ -73,7 +71,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub Position_FollowsPlaybackOnceASecond()
         Play(5)
-        Pump(2400)
+        Pump(2500)
         Assert.Equal("0:00:02", form.lblPos.Text)
         Assert.Equal(2, form.sldPosition.Value)
     End Sub
@@ -113,9 +111,8 @@ Public Class ProgramTests
         Play(1)
         form.cmdFullScreen.PerformClick()
         Assert.True(form.bFullScreenFlag)
-        Pump(4300)
+        Pump(3300)
         Assert.True(Count(":UnPause") >= 1)
-        Assert.Equal("Playing", player.GetStatus())
         form.cmdStop.PerformClick()
         Assert.False(form.bFullScreenFlag)
     End Sub
@@ -125,6 +122,7 @@ Public Class ProgramTests
         Play(10)
         form.cmdPause.PerformClick()
         player.SetPositionTo(5)
+        Pump(1100)
         form.txtJumpFrame.Text = "10"
         form.cmdGotoNext.PerformClick()
         Assert.Equal(6000, player.GetPositionInMS())

@@ -26,6 +26,12 @@ Friend Module Support
         Return path
     End Function
 
+    Friend Function NotAMovie() As String
+        Dim path As String = IO.Path.Combine(IO.Path.GetTempPath(), "not-a-movie.avi")
+        IO.File.WriteAllText(path, "plain text")
+        Return path
+    End Function
+
     Friend Function OpenForm() As frmMain
         Dim form As New frmMain()
         form.Show()
@@ -51,15 +57,17 @@ Friend Module Support
 
     ''' <summary>
     ''' Runs click, and hands the modal window it opens to answer, from a timer that the modal
-    ''' window's own message loop runs.
+    ''' window's own message loop runs. A further modal window is closed, so that a test fails
+    ''' rather than waits.
     ''' </summary>
     Friend Sub AnswerModal(ByVal click As Action, ByVal answer As Action(Of Form))
         Dim timer As New Timer With {.Interval = 200}
+        Dim answered As Boolean
         AddHandler timer.Tick, Sub()
                                    For Each f As Form In Application.OpenForms
                                        If f.Modal Then
-                                           timer.Stop()
-                                           answer(f)
+                                           If answered Then f.Close() Else answer(f)
+                                           answered = True
                                            Return
                                        End If
                                    Next
