@@ -101,15 +101,16 @@ namespace Video_Player_ActiveX
             return Result(0);
         }
 
-        private int Play(string raised)
+        private int Play(Action<__cVideoPlayer> raised)
         {
             if (!open)
             {
                 return Result(ErrNoMovie);
             }
+            Advance();
             since = DateTime.UtcNow;
             state = "Playing";
-            Raise(s => (raised == "Play" ? (Action)s.Play : s.UnPause)());
+            Raise(raised);
             return Result(0);
         }
 
@@ -164,18 +165,18 @@ namespace Video_Player_ActiveX
             return Result(code);
         }
 
-        public int PlayMovie() => Play("Play");
+        public int PlayMovie() => Play(s => s.Play());
 
         public int PlayFullScreen()
         {
             windowState = "FullScreen";
-            return Play("Play");
+            return Play(s => s.Play());
         }
 
         public int RestartMovie()
         {
             Seek(0);
-            return Play("Play");
+            return Play(s => s.Play());
         }
 
         public int PauseMovie()
@@ -199,7 +200,7 @@ namespace Video_Player_ActiveX
             {
                 positionMs = 0;
             }
-            return state == "Playing" ? Result(0) : Play("UnPause");
+            return state == "Playing" ? Result(0) : Play(s => s.UnPause());
         }
 
         public int StopMovie()
