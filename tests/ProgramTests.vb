@@ -77,7 +77,7 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub Pause_TogglesWithItsCaptionAndPlayResumesAPausedMovie()
+    Public Sub Pause_TogglesWithItsCaptionAndWhatResumesOrStopsThePausedMovieResetsIt()
         Play(5)
         form.cmdPause.PerformClick()
         Assert.Equal("UnPause", form.cmdPause.Text)
@@ -92,6 +92,11 @@ Public Class ProgramTests
         Assert.Equal(2, Count(":Pause" & vbCrLf))
         Assert.Equal(2, Count(":UnPause" & vbCrLf))
         Assert.Equal(1, Count(":Open Media:"))
+        For Each button As Button In {form.cmdReplay, form.cmdFullScreen, form.cmdStop}
+            form.cmdPause.PerformClick()
+            button.PerformClick()
+            Assert.Equal("Pause", form.cmdPause.Text)
+        Next
     End Sub
 
     <Fact>

@@ -46,7 +46,8 @@ Friend Class frmMain
 	End Sub
 	
 	Private Sub cmdPause_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdPause.Click
-		' The button caption doubles as the pause state; Play resets it when it resumes.
+		' The button caption doubles as the pause state; the player's Play, UnPause and StopPlay
+		' events reset it, whichever button started or stopped the movie.
 		If cmdPause.Text = "Pause" Then
 			Call cVideoPlayer1.PauseMovie()
 			cmdPause.Text = "UnPause"
@@ -193,14 +194,17 @@ Friend Class frmMain
 	
 	Private Sub cVideoPlayer1_Play(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cVideoPlayer1.Play
 		txtStatus.Text = txtStatus.Text & TimeOfDay & ":Play" & vbCrLf
+		cmdPause.Text = "Pause"
 	End Sub
 	
 	Private Sub cVideoPlayer1_StopPlay(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cVideoPlayer1.StopPlay
 		txtStatus.Text = txtStatus.Text & TimeOfDay & ":Stop Play" & vbCrLf
+		cmdPause.Text = "Pause"
 	End Sub
 	
 	Private Sub cVideoPlayer1_UnPause(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cVideoPlayer1.UnPause
 		txtStatus.Text = txtStatus.Text & TimeOfDay & ":UnPause" & vbCrLf
+		cmdPause.Text = "Pause"
 	End Sub
 	
 	Private Sub cVideoPlayer1_ErrorEvent(ByVal eventSender As System.Object, ByVal eventArgs As AxVideo_Player_ActiveX.__cVideoPlayer_ErrorEvent) Handles cVideoPlayer1.ErrorEvent
