@@ -226,9 +226,7 @@ namespace AxVideo_Player_ActiveX
 
             // Like the other seek methods, this returns the control's own integer result
             // untouched. The wrapper does not turn a failure code into an exception.
-            System.Int32 RewindByMSResult = ocx.RewindByMS(numMS);
-            return RewindByMSResult;
-
+            return ocx.RewindByMS(numMS);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.RewindByFrames"]/*' />
@@ -241,9 +239,7 @@ namespace AxVideo_Player_ActiveX
 
             // The count is passed through unchanged. Whether a negative count or one beyond the
             // start is clamped is left to the control.
-            System.Int32 RewindByFramesResult = ocx.RewindByFrames(numFrames);
-            return RewindByFramesResult;
-
+            return ocx.RewindByFrames(numFrames);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.RewindBySeconds"]/*' />
@@ -254,9 +250,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("RewindBySeconds", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 RewindBySecondsResult = ocx.RewindBySeconds(numSec);
-            return RewindBySecondsResult;
-
+            return ocx.RewindBySeconds(numSec);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.ForwardByFrames"]/*' />
@@ -269,9 +263,7 @@ namespace AxVideo_Player_ActiveX
 
             // Forward stepping by frames returns the control's result as is. The wrapper does no
             // bounds check against GetLengthInFrames.
-            System.Int32 ForwardByFramesResult = ocx.ForwardByFrames(numFrames);
-            return ForwardByFramesResult;
-
+            return ocx.ForwardByFrames(numFrames);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.ForwardByMS"]/*' />
@@ -282,9 +274,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("ForwardByMS", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 ForwardByMSResult = ocx.ForwardByMS(numMS);
-            return ForwardByMSResult;
-
+            return ocx.ForwardByMS(numMS);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.ForwardBySeconds"]/*' />
@@ -295,9 +285,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("ForwardBySeconds", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 ForwardBySecondsResult = ocx.ForwardBySeconds(numSec);
-            return ForwardBySecondsResult;
-
+            return ocx.ForwardBySeconds(numSec);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.CheckDeviceReady"]/*' />
@@ -308,9 +296,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("CheckDeviceReady", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.String CheckDeviceReadyResult = ocx.CheckDeviceReady();
-            return CheckDeviceReadyResult;
-
+            return ocx.CheckDeviceReady();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetSpeed"]/*' />
@@ -322,9 +308,7 @@ namespace AxVideo_Player_ActiveX
             }
 
             // The speed value goes to the control with no range validation in the wrapper.
-            System.Int32 SetSpeedResult = ocx.SetSpeed(value);
-            return SetSpeedResult;
-
+            return ocx.SetSpeed(value);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetLeftVolume"]/*' />
@@ -337,9 +321,7 @@ namespace AxVideo_Player_ActiveX
 
             // The left and right channel setters are separate from SetVolume. Each takes a raw
             // Int32 that the wrapper does not scale or clamp.
-            System.Int32 SetLeftVolumeResult = ocx.SetLeftVolume(value);
-            return SetLeftVolumeResult;
-
+            return ocx.SetLeftVolume(value);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetRightVolume"]/*' />
@@ -350,9 +332,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("SetRightVolume", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 SetRightVolumeResult = ocx.SetRightVolume(value);
-            return SetRightVolumeResult;
-
+            return ocx.SetRightVolume(value);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SecondsAsTimeString"]/*' />
@@ -365,9 +345,7 @@ namespace AxVideo_Player_ActiveX
 
             // Formatting is done by the control, and the wrapper adds no handling for negative
             // seconds.
-            System.String SecondsAsTimeStringResult = ocx.SecondsAsTimeString(wSeconds);
-            return SecondsAsTimeStringResult;
-
+            return ocx.SecondsAsTimeString(wSeconds);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetLengthInFrames"]/*' />
@@ -378,9 +356,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetLengthInFrames", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 GetLengthInFramesResult = ocx.GetLengthInFrames();
-            return GetLengthInFramesResult;
-
+            return ocx.GetLengthInFrames();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetLengthInMS"]/*' />
@@ -391,9 +367,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetLengthInMS", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 GetLengthInMSResult = ocx.GetLengthInMS();
-            return GetLengthInMSResult;
-
+            return ocx.GetLengthInMS();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.PlayFullScreen"]/*' />
@@ -404,9 +378,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("PlayFullScreen", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 PlayFullScreenResult = ocx.PlayFullScreen();
-            return PlayFullScreenResult;
-
+            return ocx.PlayFullScreen();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetLengthInSec"]/*' />
@@ -417,9 +389,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetLengthInSec", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 GetLengthInSecResult = ocx.GetLengthInSec();
-            return GetLengthInSecResult;
-
+            return ocx.GetLengthInSec();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetVideoOff"]/*' />
@@ -430,9 +400,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("SetVideoOff", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 SetVideoOffResult = ocx.SetVideoOff();
-            return SetVideoOffResult;
-
+            return ocx.SetVideoOff();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetVideoOn"]/*' />
@@ -443,9 +411,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("SetVideoOn", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 SetVideoOnResult = ocx.SetVideoOn();
-            return SetVideoOnResult;
-
+            return ocx.SetVideoOn();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.PauseMovie"]/*' />
@@ -456,9 +422,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("PauseMovie", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 PauseMovieResult = ocx.PauseMovie();
-            return PauseMovieResult;
-
+            return ocx.PauseMovie();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.ResumeMovie"]/*' />
@@ -469,9 +433,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("ResumeMovie", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 ResumeMovieResult = ocx.ResumeMovie();
-            return ResumeMovieResult;
-
+            return ocx.ResumeMovie();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetPositionInMS"]/*' />
@@ -482,9 +444,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetPositionInMS", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 GetPositionInMSResult = ocx.GetPositionInMS();
-            return GetPositionInMSResult;
-
+            return ocx.GetPositionInMS();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetRate"]/*' />
@@ -495,9 +455,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetRate", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 GetRateResult = ocx.GetRate();
-            return GetRateResult;
-
+            return ocx.GetRate();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetPositionInFrames"]/*' />
@@ -508,9 +466,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetPositionInFrames", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 GetPositionInFramesResult = ocx.GetPositionInFrames();
-            return GetPositionInFramesResult;
-
+            return ocx.GetPositionInFrames();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetStatus"]/*' />
@@ -521,9 +477,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetStatus", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.String GetStatusResult = ocx.GetStatus();
-            return GetStatusResult;
-
+            return ocx.GetStatus();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.CloseMovie"]/*' />
@@ -534,9 +488,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("CloseMovie", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 CloseMovieResult = ocx.CloseMovie();
-            return CloseMovieResult;
-
+            return ocx.CloseMovie();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetFormatPosition"]/*' />
@@ -547,9 +499,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetFormatPosition", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.String GetFormatPositionResult = ocx.GetFormatPosition();
-            return GetFormatPositionResult;
-
+            return ocx.GetFormatPosition();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetFormatLength"]/*' />
@@ -560,9 +510,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetFormatLength", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.String GetFormatLengthResult = ocx.GetFormatLength();
-            return GetFormatLengthResult;
-
+            return ocx.GetFormatLength();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetVolume"]/*' />
@@ -573,9 +521,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetVolume", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 GetVolumeResult = ocx.GetVolume();
-            return GetVolumeResult;
-
+            return ocx.GetVolume();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetVideoStatus"]/*' />
@@ -586,9 +532,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetVideoStatus", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.String GetVideoStatusResult = ocx.GetVideoStatus();
-            return GetVideoStatusResult;
-
+            return ocx.GetVideoStatus();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetTimeFormat"]/*' />
@@ -599,9 +543,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetTimeFormat", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.String GetTimeFormatResult = ocx.GetTimeFormat();
-            return GetTimeFormatResult;
-
+            return ocx.GetTimeFormat();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetLeftVolume"]/*' />
@@ -612,9 +554,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetLeftVolume", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 GetLeftVolumeResult = ocx.GetLeftVolume();
-            return GetLeftVolumeResult;
-
+            return ocx.GetLeftVolume();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetPositionInSec"]/*' />
@@ -625,9 +565,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetPositionInSec", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 GetPositionInSecResult = ocx.GetPositionInSec();
-            return GetPositionInSecResult;
-
+            return ocx.GetPositionInSec();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetRightVolume"]/*' />
@@ -638,9 +576,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetRightVolume", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 GetRightVolumeResult = ocx.GetRightVolume();
-            return GetRightVolumeResult;
-
+            return ocx.GetRightVolume();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetAudioOff"]/*' />
@@ -651,9 +587,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("SetAudioOff", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 SetAudioOffResult = ocx.SetAudioOff();
-            return SetAudioOffResult;
-
+            return ocx.SetAudioOff();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetAudioOn"]/*' />
@@ -664,9 +598,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("SetAudioOn", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 SetAudioOnResult = ocx.SetAudioOn();
-            return SetAudioOnResult;
-
+            return ocx.SetAudioOn();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetLeftOff"]/*' />
@@ -677,9 +609,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("SetLeftOff", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 SetLeftOffResult = ocx.SetLeftOff();
-            return SetLeftOffResult;
-
+            return ocx.SetLeftOff();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetRightOff"]/*' />
@@ -690,9 +620,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("SetRightOff", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 SetRightOffResult = ocx.SetRightOff();
-            return SetRightOffResult;
-
+            return ocx.SetRightOff();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetLeftOn"]/*' />
@@ -703,9 +631,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("SetLeftOn", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 SetLeftOnResult = ocx.SetLeftOn();
-            return SetLeftOnResult;
-
+            return ocx.SetLeftOn();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetRightOn"]/*' />
@@ -716,9 +642,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("SetRightOn", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 SetRightOnResult = ocx.SetRightOn();
-            return SetRightOnResult;
-
+            return ocx.SetRightOn();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetDoorOpen"]/*' />
@@ -729,9 +653,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("SetDoorOpen", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 SetDoorOpenResult = ocx.SetDoorOpen();
-            return SetDoorOpenResult;
-
+            return ocx.SetDoorOpen();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetDoorClosed"]/*' />
@@ -742,9 +664,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("SetDoorClosed", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 SetDoorClosedResult = ocx.SetDoorClosed();
-            return SetDoorClosedResult;
-
+            return ocx.SetDoorClosed();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetVolume"]/*' />
@@ -755,9 +675,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("SetVolume", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 SetVolumeResult = ocx.SetVolume(lValue);
-            return SetVolumeResult;
-
+            return ocx.SetVolume(lValue);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SetPositionTo"]/*' />
@@ -770,9 +688,7 @@ namespace AxVideo_Player_ActiveX
 
             // The parameter is named as a second count. The wrapper passes it unchanged, with no
             // check against GetLengthInSec.
-            System.Int32 SetPositionToResult = ocx.SetPositionTo(lSecond);
-            return SetPositionToResult;
-
+            return ocx.SetPositionTo(lSecond);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.RestartMovie"]/*' />
@@ -783,9 +699,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("RestartMovie", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 RestartMovieResult = ocx.RestartMovie();
-            return RestartMovieResult;
-
+            return ocx.RestartMovie();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.Init"]/*' />
@@ -798,21 +712,17 @@ namespace AxVideo_Player_ActiveX
 
             // The parameterless overload forwards to the same COM Init as Init(string). It fills
             // the one argument slot with an empty string and does not interpret that value.
-            object[] _p0 = new object[1];
-            _p0[0] = "";
-
-            System.Type _t0 = typeof(Video_Player_ActiveX._cVideoPlayer);
+            object[] arguments = new object[1];
+            arguments[0] = "";
 
             // The lookup is by name only. If the interface type ever exposed more than one member
             // named Init, GetMethod would throw AmbiguousMatchException instead of choosing one.
-            System.Reflection.MethodInfo _m0 = _t0.GetMethod("Init");
+            System.Reflection.MethodInfo init = typeof(Video_Player_ActiveX._cVideoPlayer).GetMethod("Init");
 
             // MethodInfo.Invoke boxes the COM return value as object, so it is unboxed to Int32
             // here. An exception thrown inside the call arrives wrapped in
             // TargetInvocationException.
-            System.Int32 InitResult = (System.Int32)_m0.Invoke(ocx, _p0);
-            return InitResult;
-
+            return (System.Int32)init.Invoke(ocx, arguments);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.Init1"]/*' />
@@ -824,9 +734,7 @@ namespace AxVideo_Player_ActiveX
             }
 
             // sKey is passed unchanged, including null.
-            System.Int32 InitResult = ocx.Init(sKey);
-            return InitResult;
-
+            return ocx.Init(sKey);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.DeInit"]/*' />
@@ -837,9 +745,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("DeInit", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 DeInitResult = ocx.DeInit();
-            return DeInitResult;
-
+            return ocx.DeInit();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.StepFrames"]/*' />
@@ -850,9 +756,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("StepFrames", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 StepFramesResult = ocx.StepFrames(value);
-            return StepFramesResult;
-
+            return ocx.StepFrames(value);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.RestoreSizeDefault"]/*' />
@@ -863,9 +767,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("RestoreSizeDefault", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 RestoreSizeDefaultResult = ocx.RestoreSizeDefault();
-            return RestoreSizeDefaultResult;
-
+            return ocx.RestoreSizeDefault();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.OpenMovie"]/*' />
@@ -876,9 +778,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("OpenMovie", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 OpenMovieResult = ocx.OpenMovie();
-            return OpenMovieResult;
-
+            return ocx.OpenMovie();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.OpenMovie1"]/*' />
@@ -891,9 +791,7 @@ namespace AxVideo_Player_ActiveX
 
             // bNewWindow is passed straight to the control, which decides whether playback gets
             // its own window or stays in the host.
-            System.Int32 OpenMovieWindowResult = ocx.OpenMovieWindow(sFileName, bNewWindow);
-            return OpenMovieWindowResult;
-
+            return ocx.OpenMovieWindow(sFileName, bNewWindow);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.MinimizeMovie"]/*' />
@@ -904,9 +802,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("MinimizeMovie", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 MinimizeMovieResult = ocx.MinimizeMovie();
-            return MinimizeMovieResult;
-
+            return ocx.MinimizeMovie();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.PlayMovie"]/*' />
@@ -917,9 +813,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("PlayMovie", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 PlayMovieResult = ocx.PlayMovie();
-            return PlayMovieResult;
-
+            return ocx.PlayMovie();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.HideMovie"]/*' />
@@ -930,9 +824,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("HideMovie", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 HideMovieResult = ocx.HideMovie();
-            return HideMovieResult;
-
+            return ocx.HideMovie();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.ShowMovie"]/*' />
@@ -943,9 +835,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("ShowMovie", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 ShowMovieResult = ocx.ShowMovie();
-            return ShowMovieResult;
-
+            return ocx.ShowMovie();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.RestoreMovie"]/*' />
@@ -956,9 +846,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("RestoreMovie", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 RestoreMovieResult = ocx.RestoreMovie();
-            return RestoreMovieResult;
-
+            return ocx.RestoreMovie();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.StopMovie"]/*' />
@@ -969,9 +857,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("StopMovie", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 StopMovieResult = ocx.StopMovie();
-            return StopMovieResult;
-
+            return ocx.StopMovie();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.ExtractCurrentMovieSize"]/*' />
@@ -984,9 +870,7 @@ namespace AxVideo_Player_ActiveX
 
             // wWidth and wHeight are by-reference, so the caller's variables are overwritten with
             // whatever the control writes. wLeft and wTop are input only.
-            System.Int32 ExtractCurrentMovieSizeResult = ocx.ExtractCurrentMovieSize(wLeft, wTop, ref wWidth, ref wHeight);
-            return ExtractCurrentMovieSizeResult;
-
+            return ocx.ExtractCurrentMovieSize(wLeft, wTop, ref wWidth, ref wHeight);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.ExtractDefaultMovieSize"]/*' />
@@ -999,9 +883,7 @@ namespace AxVideo_Player_ActiveX
 
             // Both arguments are by-reference outputs. Callers must pass initialised variables, as
             // C# requires for ref arguments.
-            System.Int32 ExtractDefaultMovieSizeResult = ocx.ExtractDefaultMovieSize(ref wWidth, ref wHeight);
-            return ExtractDefaultMovieSizeResult;
-
+            return ocx.ExtractDefaultMovieSize(ref wWidth, ref wHeight);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetBitsPerPixel"]/*' />
@@ -1012,9 +894,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetBitsPerPixel", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 GetBitsPerPixelResult = ocx.GetBitsPerPixel();
-            return GetBitsPerPixelResult;
-
+            return ocx.GetBitsPerPixel();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetMovieInput"]/*' />
@@ -1025,9 +905,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetMovieInput", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.String GetMovieInputResult = ocx.GetMovieInput();
-            return GetMovieInputResult;
-
+            return ocx.GetMovieInput();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetMovieOutput"]/*' />
@@ -1038,9 +916,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetMovieOutput", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.String GetMovieOutputResult = ocx.GetMovieOutput();
-            return GetMovieOutputResult;
-
+            return ocx.GetMovieOutput();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetAudioStatus"]/*' />
@@ -1051,9 +927,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetAudioStatus", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.String GetAudioStatusResult = ocx.GetAudioStatus();
-            return GetAudioStatusResult;
-
+            return ocx.GetAudioStatus();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.SizeLocateMovie"]/*' />
@@ -1066,9 +940,7 @@ namespace AxVideo_Player_ActiveX
 
             // The four values are passed in left, top, width, height order. Swapping them would
             // compile silently because all four are Int32.
-            System.Int32 SizeLocateMovieResult = ocx.SizeLocateMovie(left, top, width, height);
-            return SizeLocateMovieResult;
-
+            return ocx.SizeLocateMovie(left, top, width, height);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.IsMoviePlaying"]/*' />
@@ -1081,9 +953,7 @@ namespace AxVideo_Player_ActiveX
 
             // This returns the control's own answer at the time of the call. It may differ from
             // the last Play, Pause or StopPlay event if a notification has not yet arrived.
-            System.Boolean IsMoviePlayingResult = ocx.IsMoviePlaying();
-            return IsMoviePlayingResult;
-
+            return ocx.IsMoviePlaying();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.IsMoviePaused"]/*' />
@@ -1094,9 +964,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("IsMoviePaused", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Boolean IsMoviePausedResult = ocx.IsMoviePaused();
-            return IsMoviePausedResult;
-
+            return ocx.IsMoviePaused();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.CheckError"]/*' />
@@ -1108,22 +976,18 @@ namespace AxVideo_Player_ActiveX
             }
 
             // The COM CheckError takes its error number by reference. Reflection writes any
-            // updated value back into _p0[0], but this overload returns only the message string
-            // and drops that number.
-            object[] _p0 = new object[1];
+            // updated value back into arguments[0], but this overload returns only the message
+            // string and drops that number.
+            object[] arguments = new object[1];
             // This boxes an Int32 zero because the by-reference parameter is typed Int32. A boxed
             // value of another type would make Invoke throw ArgumentException.
-            _p0[0] = 0;
-
-            System.Type _t0 = typeof(Video_Player_ActiveX._cVideoPlayer);
+            arguments[0] = 0;
 
             // This is the same name-only lookup as in Init(), so a second CheckError member on the
             // interface would make GetMethod ambiguous.
-            System.Reflection.MethodInfo _m0 = _t0.GetMethod("CheckError");
+            System.Reflection.MethodInfo checkError = typeof(Video_Player_ActiveX._cVideoPlayer).GetMethod("CheckError");
 
-            System.String CheckErrorResult = (System.String)_m0.Invoke(ocx, _p0);
-            return CheckErrorResult;
-
+            return (System.String)checkError.Invoke(ocx, arguments);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.CheckError1"]/*' />
@@ -1137,9 +1001,7 @@ namespace AxVideo_Player_ActiveX
             // lErr is passed through by reference, so the caller's variable receives whatever
             // number the control writes back. Use this overload when the numeric code is needed as
             // well as the text.
-            System.String CheckErrorResult = ocx.CheckError(ref lErr);
-            return CheckErrorResult;
-
+            return ocx.CheckError(ref lErr);
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetDeviceName"]/*' />
@@ -1150,9 +1012,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetDeviceName", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.String GetDeviceNameResult = ocx.GetDeviceName();
-            return GetDeviceNameResult;
-
+            return ocx.GetDeviceName();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetDeviceVersion"]/*' />
@@ -1163,9 +1023,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetDeviceVersion", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.String GetDeviceVersionResult = ocx.GetDeviceVersion();
-            return GetDeviceVersionResult;
-
+            return ocx.GetDeviceVersion();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetNominalFrameRate"]/*' />
@@ -1176,9 +1034,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetNominalFrameRate", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 GetNominalFrameRateResult = ocx.GetNominalFrameRate();
-            return GetNominalFrameRateResult;
-
+            return ocx.GetNominalFrameRate();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetFramePerSecRate"]/*' />
@@ -1189,9 +1045,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetFramePerSecRate", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.Int32 GetFramePerSecRateResult = ocx.GetFramePerSecRate();
-            return GetFramePerSecRateResult;
-
+            return ocx.GetFramePerSecRate();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetCurrentSize"]/*' />
@@ -1202,9 +1056,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetCurrentSize", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.String GetCurrentSizeResult = ocx.GetCurrentSize();
-            return GetCurrentSizeResult;
-
+            return ocx.GetCurrentSize();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.GetDefaultSize"]/*' />
@@ -1215,9 +1067,7 @@ namespace AxVideo_Player_ActiveX
                 throw new AxHost.InvalidActiveXStateException("GetDefaultSize", AxHost.ActiveXInvokeKind.MethodInvoke);
             }
 
-            System.String GetDefaultSizeResult = ocx.GetDefaultSize();
-            return GetDefaultSizeResult;
-
+            return ocx.GetDefaultSize();
         }
 
         /// <include file='doc\AxcVideoPlayer.uex' path='docs/doc[@for="AxcVideoPlayer.CreateSink"]/*' />
