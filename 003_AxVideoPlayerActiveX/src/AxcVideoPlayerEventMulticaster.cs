@@ -16,8 +16,7 @@ namespace AxVideo_Player_ActiveX {
     }
 
     public virtual void Error(int lErrNumber, string sErrMessage) {
-      __cVideoPlayer_ErrorEvent e = new __cVideoPlayer_ErrorEvent(lErrNumber, sErrMessage);
-      parent.RaiseOnErrorEvent(parent, e);
+      parent.RaiseOnErrorEvent(parent, new __cVideoPlayer_ErrorEvent(lErrNumber, sErrMessage));
     }
 
     /// <summary>
@@ -32,23 +31,19 @@ namespace AxVideo_Player_ActiveX {
     }
 
     public virtual void Play() {
-      EventArgs e = new EventArgs();
-      parent.RaiseOnPlay(parent, e);
+      parent.RaiseOnPlay(parent, new EventArgs());
     }
 
     public virtual void StopPlay() {
-      EventArgs e = new EventArgs();
-      parent.RaiseOnStopPlay(parent, e);
+      parent.RaiseOnStopPlay(parent, new EventArgs());
     }
 
     public virtual void Pause() {
-      EventArgs e = new EventArgs();
-      parent.RaiseOnPause(parent, e);
+      parent.RaiseOnPause(parent, new EventArgs());
     }
 
     public virtual void UnPause() {
-      EventArgs e = new EventArgs();
-      parent.RaiseOnUnPause(parent, e);
+      parent.RaiseOnUnPause(parent, new EventArgs());
     }
   }
 }
