@@ -24,12 +24,8 @@ namespace Video_Player_ActiveX
         /// </summary>
         private void Init()
         {
-            IConnectionPoint point = null;
-            // These bytes are the interface's Guid in little-endian field layout, matching the
-            // Guid attribute on the __cVideoPlayer interface.
-            Guid riid = new Guid(new byte[] { 0x9e, 0xb7, 0x73, 0x88, 0xb2, 0xe7, 0xe9, 0x41, 0xbf, 0xad, 0x45, 0x59, 0xf5, 0xbc, 0xdc, 0x49 });
-            m_ConnectionPointContainer.FindConnectionPoint(ref riid, out point);
-            m_ConnectionPoint = (IConnectionPoint)point;
+            Guid riid = typeof(__cVideoPlayer).GUID;
+            m_ConnectionPointContainer.FindConnectionPoint(ref riid, out m_ConnectionPoint);
             m_aEventSinkHelpers = new ArrayList();
         }
 
@@ -47,11 +43,9 @@ namespace Video_Player_ActiveX
                     Init();
                 }
                 __cVideoPlayer_SinkHelper obj = new __cVideoPlayer_SinkHelper();
-                int pdwCookie = 0;
                 // Advise runs before the sink is added to the list, so if it throws the list gains
                 // no entry without a cookie.
-                m_ConnectionPoint.Advise(obj, out pdwCookie);
-                obj.m_dwCookie = pdwCookie;
+                m_ConnectionPoint.Advise(obj, out obj.m_dwCookie);
                 obj.m_ErrorDelegate = handler;
                 m_aEventSinkHelpers.Add(obj);
             }
@@ -113,9 +107,7 @@ namespace Video_Player_ActiveX
                     Init();
                 }
                 __cVideoPlayer_SinkHelper obj = new __cVideoPlayer_SinkHelper();
-                int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj, out pdwCookie);
-                obj.m_dwCookie = pdwCookie;
+                m_ConnectionPoint.Advise(obj, out obj.m_dwCookie);
                 obj.m_OpenMediaDelegate = handler;
                 m_aEventSinkHelpers.Add(obj);
             }
@@ -167,9 +159,7 @@ namespace Video_Player_ActiveX
                     Init();
                 }
                 __cVideoPlayer_SinkHelper obj = new __cVideoPlayer_SinkHelper();
-                int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj, out pdwCookie);
-                obj.m_dwCookie = pdwCookie;
+                m_ConnectionPoint.Advise(obj, out obj.m_dwCookie);
                 obj.m_PlayDelegate = handler;
                 m_aEventSinkHelpers.Add(obj);
             }
@@ -221,9 +211,7 @@ namespace Video_Player_ActiveX
                     Init();
                 }
                 __cVideoPlayer_SinkHelper obj = new __cVideoPlayer_SinkHelper();
-                int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj, out pdwCookie);
-                obj.m_dwCookie = pdwCookie;
+                m_ConnectionPoint.Advise(obj, out obj.m_dwCookie);
                 obj.m_StopPlayDelegate = handler;
                 m_aEventSinkHelpers.Add(obj);
             }
@@ -275,9 +263,7 @@ namespace Video_Player_ActiveX
                     Init();
                 }
                 __cVideoPlayer_SinkHelper obj = new __cVideoPlayer_SinkHelper();
-                int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj, out pdwCookie);
-                obj.m_dwCookie = pdwCookie;
+                m_ConnectionPoint.Advise(obj, out obj.m_dwCookie);
                 obj.m_PauseDelegate = handler;
                 m_aEventSinkHelpers.Add(obj);
             }
@@ -329,9 +315,7 @@ namespace Video_Player_ActiveX
                     Init();
                 }
                 __cVideoPlayer_SinkHelper obj = new __cVideoPlayer_SinkHelper();
-                int pdwCookie = 0;
-                m_ConnectionPoint.Advise(obj, out pdwCookie);
-                obj.m_dwCookie = pdwCookie;
+                m_ConnectionPoint.Advise(obj, out obj.m_dwCookie);
                 obj.m_UnPauseDelegate = handler;
                 m_aEventSinkHelpers.Add(obj);
             }
@@ -378,7 +362,6 @@ namespace Video_Player_ActiveX
         /// the cast throws.
         /// </summary>
         public __cVideoPlayer_EventProvider(object RCWofConnectionPointContainer)
-            : base()
         {
             m_ConnectionPointContainer = (IConnectionPointContainer)RCWofConnectionPointContainer;
         }

@@ -85,7 +85,6 @@ namespace Video_Player_ActiveX
         }
 
         internal __cVideoPlayer_SinkHelper()
-            : base()
         {
         }
     }
