@@ -26,13 +26,13 @@ namespace Video_Player_ActiveX
         public virtual extern string Filename { [MethodImpl(MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.BStr)] get; [MethodImpl(MethodImplOptions.InternalCall)] [param: In, MarshalAs(UnmanagedType.BStr)] set; }
 
         // Methods
-        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030001)]
-        public virtual extern int Init([In, Optional, MarshalAs(UnmanagedType.BStr)] string sKey);
         /// <summary>
         /// The key is sent as a BSTR and is marked Optional, so a caller may omit it. The int that
         /// comes back is the COM return value, not an HRESULT. A failing HRESULT is raised as a
         /// COMException instead.
         /// </summary>
+        [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030001)]
+        public virtual extern int Init([In, Optional, MarshalAs(UnmanagedType.BStr)] string sKey);
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030002)]
         public virtual extern int DeInit();
         [MethodImpl(MethodImplOptions.InternalCall), DispId(0x60030003)]
