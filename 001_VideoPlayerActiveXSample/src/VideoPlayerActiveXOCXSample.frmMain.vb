@@ -83,7 +83,7 @@ Friend Class frmMain
 			Exit Sub
 		End If
 		
-		lblTotal.Text = cVideoPlayer1.SecondsAsTimeString(Val(CStr(cVideoPlayer1.GetLengthInSec())))
+		lblTotal.Text = cVideoPlayer1.SecondsAsTimeString(cVideoPlayer1.GetLengthInSec())
 		
 		' The slider runs in whole seconds. Ticks and page steps are one hundredth of the length,
 		' so a 300 second clip steps by 3.
